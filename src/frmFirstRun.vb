@@ -1,0 +1,3 @@
+Public Class frmFirstRun
+
+End Class
