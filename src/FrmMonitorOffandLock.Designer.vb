@@ -421,6 +421,7 @@ Partial Class FrmMonitorOffandLock
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.Name = "FrmMonitorOffandLock"
+        Me.ShowInTaskbar = False
         Me.StartPosition = System.Windows.Forms.FormStartPosition.CenterScreen
         Me.Text = "Monitor Off and Lock"
         Me.ContextMenuStrip1.ResumeLayout(False)
