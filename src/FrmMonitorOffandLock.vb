@@ -145,9 +145,9 @@ ByVal lParam As Int32 _
             End If
 
             My.Settings.Save()
-
-            DisableAtFrLoad()
         End If
+
+        DisableAtFrLoad()
         
     End Sub
 
