@@ -3,12 +3,6 @@ Public Class JobTests
 
     Const MonitorOff As String = "SendMessage message=0x112 wParam=0xF170 lParam=2"
 
-    Sub SaveMonitorOffHotkey()
-        Settings.AppSettMOffCtrl = True
-        Settings.AppSettMOffAlt = True
-        Settings.AppSettMOffComboBox = "F5"
-    End Sub
-
     <Fact>
     Public Sub OptionShowsTheSavedSettingsAndWhetherTheShortcutExists()
         SaveMonitorOffHotkey()
@@ -136,7 +130,7 @@ Public Class JobTests
     Public Sub LeftClickOnTheTrayIconTurnsTheMonitorOff()
         Dim form = StartAgain()
 
-        ClickTrayIcon(form, MouseButtons.Left)
+        LeftClickTrayIcon(form)
 
         Assert.Contains(MonitorOff, User32Calls())
     End Sub

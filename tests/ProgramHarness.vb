@@ -66,6 +66,13 @@ Public Class ProgramHarness
         Return Start()
     End Function
 
+    ''' <summary>Ctrl + Alt + F5 for Monitor Off, as Apply leaves it; saved by the next StartAgain.</summary>
+    Public Shared Sub SaveMonitorOffHotkey()
+        Settings.AppSettMOffCtrl = True
+        Settings.AppSettMOffAlt = True
+        Settings.AppSettMOffComboBox = "F5"
+    End Sub
+
     Sub CloseMessageBoxes(ByVal sender As Object, ByVal e As EventArgs)
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             Dim text As FieldInfo = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
@@ -108,8 +115,8 @@ Public Class ProgramHarness
         GetType(Form).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {hotkey})
     End Sub
 
-    Public Shared Sub ClickTrayIcon(ByVal form As FrmMonitorOffandLock, ByVal button As MouseButtons)
-        GetType(NotifyIcon).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.NotifyIcon1, {New MouseEventArgs(button, 1, 0, 0, 0)})
+    Public Shared Sub LeftClickTrayIcon(ByVal form As FrmMonitorOffandLock)
+        GetType(NotifyIcon).GetMethod("OnMouseClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form.NotifyIcon1, {New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)})
     End Sub
 
     ''' <summary>Closes what a test left open, so that no hotkey stays registered for the next.</summary>

@@ -28,10 +28,7 @@ Public Class StartTests
 
     <Fact>
     Public Sub HotkeySavedEarlierIsRegisteredAgainAtStart()
-        Settings.AppSettMOffCtrl = True
-        Settings.AppSettMOffAlt = True
-        Settings.AppSettMOffComboBox = "F5"
-
+        SaveMonitorOffHotkey()
         Dim form = StartAgain()
 
         Assert.Empty(Shown)
