@@ -74,7 +74,7 @@ Public Class JobTests
         Choose(form.ComboBoxMoff, "None")
         form.ButtonApply.PerformClick()
 
-        Assert.Equal("UnregisterHotKey id=1020 released", User32Calls().Last(Function(line) line.Contains(" id=1020 ")))
+        Assert.Equal("UnregisterHotKey id=1020 released", LastUser32Call(1020))
     End Sub
 
     <Fact>
@@ -145,7 +145,7 @@ Public Class JobTests
             menu(form).PerformClick()
 
             Assert.True(form.IsDisposed)
-            Assert.Equal("UnregisterHotKey id=1020 released", User32Calls().Last(Function(line) line.Contains(" id=1020 ")))
+            Assert.Equal("UnregisterHotKey id=1020 released", LastUser32Call(1020))
         Next
     End Sub
 

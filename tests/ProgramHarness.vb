@@ -89,6 +89,11 @@ Public Class ProgramHarness
         Return File.ReadAllLines(User32Log).Select(Function(line) Text.RegularExpressions.Regex.Replace(line, " hwnd=\S+", "")).ToArray()
     End Function
 
+    ''' <summary>The last call recorded for the hotkey id: whether it was left registered or released.</summary>
+    Public Shared Function LastUser32Call(ByVal id As Integer) As String
+        Return User32Calls().Last(Function(line) line.Contains(" id=" & id & " "))
+    End Function
+
     Public Shared Sub ForgetUser32Calls()
         File.Delete(User32Log)
     End Sub

@@ -7,10 +7,6 @@ Public Class RuleTests
         Settings.AppSettLockComboBox = "F5"
     End Sub
 
-    Function LastLockCall() As String
-        Return User32Calls().Last(Function(line) line.Contains(" id=2020 "))
-    End Function
-
     <Fact>
     Public Sub MonitorOffCannotTakeTheSavedLockCombination()
         SaveLockHotkey()
@@ -34,7 +30,7 @@ Public Class RuleTests
         SaveLockHotkey()
         Dim form = StartAgain()
         Assert.Contains("RegisterHotKey id=2020 modifiers=3 key=116 registered", User32Calls())
-        Assert.Equal("UnregisterHotKey id=2020 released", LastLockCall())
+        Assert.Equal("UnregisterHotKey id=2020 released", LastUser32Call(2020))
 
         form.CheckBoxMoffCtrl.Checked = True
         Choose(form.ComboBoxMoff, "F6")
@@ -43,7 +39,7 @@ Public Class RuleTests
 
         Assert.StartsWith("Unable to register Monitor Off hotKey", Shown.Single())
         Assert.Contains("RegisterHotKey id=2020 modifiers=3 key=116 registered", User32Calls())
-        Assert.Equal("UnregisterHotKey id=2020 released", LastLockCall())
+        Assert.Equal("UnregisterHotKey id=2020 released", LastUser32Call(2020))
     End Sub
 
     <Fact>
