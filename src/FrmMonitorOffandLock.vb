@@ -129,8 +129,9 @@ ByVal lParam As Int32 _
         Else 'the hotkey were registered successfully
             ShowHideFormOrNotifyIcon("Off")
 
-            ' The launch options are written here even though AppSetting("SetLock") also copies
-            ' them when the Lock hotkey registers.
+            ' The start-up and launch options are written here, as AppSetting("SetLock") copies
+            ' them only when the Lock hotkey registers.
+            My.Settings.AppSetCkboxStartwWin = CkboxStartwWin.Checked
             If RadioBtnStartwMonOff.Checked = True Then
                 My.Settings.AppSetRadioBtnStartMonOff = True
             Else
@@ -426,8 +427,8 @@ ByVal lParam As Int32 _
             My.Settings.AppSettLockAlt = CheckBoxLockAlt.Checked
             My.Settings.AppSettLockShift = CheckBoxLockShift.Checked
             My.Settings.AppSettLockComboBox = ComboBoxLock.Text
-            ' The start-up options are copied only in this branch, so AppSetCkboxStartwWin changes
-            ' only when the Lock hotkey registers.
+            ' ButtonApply_Click also writes the start-up options, whether the Lock hotkey registers
+            ' or not.
             My.Settings.AppSetCkboxStartwWin = CkboxStartwWin.Checked
             My.Settings.AppSetRadioBtnStartMonOff = RadioBtnStartwMonOff.Checked
             My.Settings.AppSetRadioBtnStartwMonOffnLock = RadioBtnStartwMonOffnLock.Checked

@@ -29,6 +29,7 @@ Public Class StartUpClass
                 oShortcut.IconLocation = appPath & ",0"
                 oShortcut.Save()
             Catch ex As Exception
+                MsgBox("Unable to create the start-up shortcut:  " & sShortCut & vbCr & vbCr & ex.Message)
             End Try
         End If
     End Sub
