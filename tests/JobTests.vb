@@ -55,7 +55,7 @@ Public Class JobTests
 
         form.CheckBoxMoffAlt.Checked = False
         form.CheckBoxMoffShift.Checked = True
-        ApplyWhileAnotherProgramHolds(form, 6, Keys.F5)
+        ApplyWhileAnotherProgramHolds(form, FrmMonitorOffandLock.MOD_CTRL Or FrmMonitorOffandLock.MOD_Shift, Keys.F5)
 
         Assert.StartsWith("Unable to register Monitor Off hotKey:  Ctrl + Shift + F5", Shown.Single())
         Assert.Equal("None", form.ComboBoxMoff.Text)

@@ -116,8 +116,7 @@ Public Class ProgramHarness
 
     ''' <summary>A registered hotkey pressed: Windows posts WM_HOTKEY with its id to the window.</summary>
     Public Shared Sub PressHotkey(ByVal form As FrmMonitorOffandLock, ByVal id As Integer)
-        Dim hotkey = Message.Create(form.Handle, &H312, New IntPtr(id), IntPtr.Zero)
-        GetType(Form).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {hotkey})
+        GetType(Form).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, {Message.Create(form.Handle, FrmMonitorOffandLock.WM_HOTKEY, New IntPtr(id), IntPtr.Zero)})
     End Sub
 
     Public Shared Sub LeftClickTrayIcon(ByVal form As FrmMonitorOffandLock)

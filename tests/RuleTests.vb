@@ -35,7 +35,7 @@ Public Class RuleTests
         form.CheckBoxMoffCtrl.Checked = True
         Choose(form.ComboBoxMoff, "F6")
         ForgetUser32Calls()
-        ApplyWhileAnotherProgramHolds(form, 2, Keys.F6)
+        ApplyWhileAnotherProgramHolds(form, FrmMonitorOffandLock.MOD_CTRL, Keys.F6)
 
         Assert.StartsWith("Unable to register Monitor Off hotKey", Shown.Single())
         Assert.Contains("RegisterHotKey id=2020 modifiers=3 key=116 registered", User32Calls())
