@@ -1,4 +1,4 @@
-Public Class JobTests
+Public Class FeatureTests
     Inherits ProgramHarness
 
     Const MonitorOff As String = "SendMessage message=0x112 wParam=0xF170 lParam=2"
